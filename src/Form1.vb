@@ -375,8 +375,9 @@ End1:
         If comErr = 1 Then
             LabelRead.BackColor = Color.Salmon
             LabelRead.Text = "error"
-            ' On error the controls are not filled and EnableAllFunctions(True) is skipped. Only
-            ' the progress bar is hidden and the timer restarted.
+            ' On error the controls are not filled, the functions are enabled again, the progress
+            ' bar is hidden and the timer restarted.
+            EnableAllFunctions(True)
             GoTo End2
         End If
 End3:
@@ -786,9 +787,12 @@ End2:
     Private Sub CaptureScreen()
         Dim myGraphics As Graphics = Me.CreateGraphics()
         Dim s As Size = Me.Size
+        If memoryImage IsNot Nothing Then memoryImage.Dispose()
         memoryImage = New Bitmap(s.Width, s.Height, myGraphics)
         Dim memoryGraphics As Graphics = Graphics.FromImage(memoryImage)
         memoryGraphics.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, s)
+        memoryGraphics.Dispose()
+        myGraphics.Dispose()
     End Sub
 
     ''' <summary>

@@ -76,14 +76,24 @@ Public Class UnitLinkTests
     End Sub
 
     <Test>
-    Public Sub ProgramShowsErrorWhenTheUnitDoesNotAnswer()
+    Public Sub ProgramAndReadShowErrorWhenTheUnitDoesNotAnswer()
         Dim form As Form1 = AttachUnit(4)
+        Dim blank As Byte() = File.ReadAllBytes(UnitImagePath)
         File.Delete(UnitImagePath)
 
         form.ButtonProgram.PerformClick()
 
         Assert.AreEqual("error", form.LabelProgram.Text)
         Assert.AreEqual(1, comErr)
+
+        ' the unit answers again before the timer sees it gone, so the timer keeps it connected
+        form.ButtonRead.PerformClick()
+        File.WriteAllBytes(UnitImagePath, blank)
+        Pump(400)
+        Assert.AreEqual("error", form.LabelRead.Text)
+        Assert.AreEqual("PDCIS-A01T", form.TextBoxAVRconnect.Text)
+        Assert.IsTrue(form.AboutToolStripMenuItem.Enabled)
+        Assert.IsTrue(form.TextBoxDescription.Enabled)
     End Sub
 
     <Test>
