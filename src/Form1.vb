@@ -7,12 +7,8 @@ Public Class Form1
     Dim memoryImage As Bitmap
     Dim pageSetupDialog1 As New PageSetupDialog
     Dim strFilename As String = ""
-    Dim data, bW As UInt32
-    Dim cnt As Byte = 0
-    Dim rxData(256) As Byte
+    Dim bW As UInt32
     Dim rxSize, txSize As UInt32
-    Dim ftStatus As Byte
-    Dim ConnectTimerCnt As Byte
 
     ''' <summary>
     ''' This matches the maximum of 12 set on NrIgnPointsMap1 and NrIgnPointsMap2.
@@ -60,7 +56,6 @@ Public Class Form1
         Dim CalibrationText As String
         ' Open compares this code, so a change here makes older files incompatible.
         Dim deviceCode As String = CStr(437UI)
-        Dim strFilenumber As String
 
 
         If ControlRpmPointsMap1() = 1 Then
@@ -250,7 +245,6 @@ End3:
         ProgressBar.Visible = True
 
 
-        Dim comStatus As Byte = 0
         ' check for any description on the target CPU
         ' check if the thread description has 16 characters
         WriteDescriptionToAvr(TextBoxDescription, 496)

@@ -47,11 +47,9 @@ Module device_mod
 
     '******************************** private module methods **********************************************
     Private Sub ShowAngleArray(ByVal array As ClassDrawMap, NrOfControls As Integer, ByVal addr As UShort, ByVal dString As String)
-        Dim i As Integer = 0
-        Dim ign As ClassDrawMap = array
         Dim angle As NumericUpDown
         For ii As Byte = 0 To NrOfControls - 1
-            angle = ign.Angle(ii + 1)
+            angle = array.Angle(ii + 1)
             ' Each point advances two addresses. For addr 39 and ii 1 this reads characters 82 to
             ' 85.
             angle.Value = Convert16StrToDec(dString.Substring((addr + ii * 2) * 2, 4)) / 10
@@ -61,17 +59,14 @@ Module device_mod
     ''' Reads one-address speeds stored in hundreds, so 12 shows as 1200.
     ''' </summary>
     Private Sub ShowRpmArray(ByVal array As ClassDrawMap, NrOfControls As Integer, ByVal addr As UShort, ByVal dString As String)
-        Dim i As Integer = 0
-        Dim ign As ClassDrawMap = array
         Dim rpm As NumericUpDown
         For ii As Byte = 0 To NrOfControls - 1
-            rpm = ign.Rpm(ii + 1)
+            rpm = array.Rpm(ii + 1)
             rpm.Value = ConvertStrToDec(dString.Substring((addr + ii) * 2, 2)) * 100
         Next
     End Sub
     '******************************** public module methods *************************************************
     Public Sub ShowCalibration(dataString As String)
-        Dim i As Integer = 0
         ' ********* read constants form serial data *************************	
         Try
             ' Offsets here are character positions, twice the address. 18 is STATIC_ANGLE_ADDR 9
