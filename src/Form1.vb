@@ -55,7 +55,7 @@ Public Class Form1
 
         Dim CalibrationText As String
         ' Open compares this code, so a change here makes older files incompatible.
-        Dim deviceCode As String = CStr(437UI)
+        Dim deviceCode As String = CStr(DEVICE_CODE)
 
 
         If ControlRpmPointsMap1() = 1 Then
@@ -69,7 +69,7 @@ Public Class Form1
 
         ' Collect all data from controls
         ' write data to string
-        CalibrationText = "DN:PDCIS-A01T " + ControlChars.CrLf
+        CalibrationText = "DN:" & DEVICE_NAME & " " + ControlChars.CrLf
         ' Header lines are "DN:", "DC:", "D1:", then "ED:" with the calibration. Open finds each
         ' tag by searching, so the order only matters for "ED:".
         CalibrationText = CalibrationText & "DC:" & deviceCode & " " + ControlChars.CrLf
@@ -169,7 +169,7 @@ End3:
                 y = y + 1
             End While
             ' The file must carry the same device code 437 that Save writes.
-            If Not (CalibrationText.Substring(x, y) = 437UI) Then
+            If Not (CalibrationText.Substring(x, y) = DEVICE_CODE) Then
                 MsgBox("Incompatible data!", vbOKOnly, "Error!")
                 Exit Sub
             End If
@@ -247,11 +247,11 @@ End3:
 
         ' check for any description on the target CPU
         ' check if the thread description has 16 characters
-        WriteDescriptionToAvr(TextBoxDescription, 496)
+        WriteDescriptionToAvr(TextBoxDescription, DESCRIPTION_ADDR)
 
         ' The description is written first and read back. If it does not match, no map data is
         ' written and the label shows error.
-        If (TextBoxDescription.Text <> ReadDescriptionFromAvr(496)) Then
+        If (TextBoxDescription.Text <> ReadDescriptionFromAvr(DESCRIPTION_ADDR)) Then
             comErr = 1
             GoTo End1
         End If
@@ -264,7 +264,7 @@ End3:
             ' Each byte takes two characters of the calibration string, and the read starts at
             ' byte 9, so DataBulk(0) holds byte 9 and DataBulk(129) holds byte 138. For example, x
             ' = 0 reads characters 18 and 19.
-            DataBulk(x) = ConvertStrToDec(DataAll.Substring((x + 9) * 2, 2))
+            DataBulk(x) = ConvertStrToDec(DataAll.Substring((x + CALIBRATION_ADDR) * 2, 2))
         Next
 
         ' start programming  
@@ -273,7 +273,7 @@ End3:
         LabelProgram.Text = "programming"
 
         ' If a write error occurs, the readback is skipped.
-        WriteEep(DataBulk, 9, 139, ProgressBar)
+        WriteEep(DataBulk, CALIBRATION_ADDR, LAST_AVR_ADDR, ProgressBar)
         If comErr = 1 Then GoTo End1
         LabelProgram.BackColor = Color.Gold
         LabelProgram.Text = "verifying"
@@ -281,12 +281,12 @@ End3:
 
         ' The read starts at byte 0 and covers the same 139 bytes, so offsets match those in
         ' DataAll.
-        DataTail = ReadEep(0, 139, ProgressBar)
+        DataTail = ReadEep(0, LAST_AVR_ADDR, ProgressBar)
 
         ' 260 characters are the 130 bytes just programmed. Both strings start at byte 0, so the
         ' first 9 bytes (18 characters) are skipped on each side. The unit applies the new
         ' settings only when this readback matches exactly.
-        If DataAll.Substring(9 * 2, 260) = DataTail.Substring(18, 260) Then
+        If DataAll.Substring(CALIBRATION_ADDR * 2, 260) = DataTail.Substring(CALIBRATION_ADDR * 2, 260) Then
             AVR_ApplyNewSettings()
         Else
             comErr = 1
@@ -329,11 +329,11 @@ End3:
 
 
         ' check if the thread description has 16 characters
-        DescriptionAvr = ReadDescriptionFromAvr(496)
+        DescriptionAvr = ReadDescriptionFromAvr(DESCRIPTION_ADDR)
 
         ' The description is read twice. If the two reads differ, the link is treated as
         ' unreliable and the read stops before any map data is fetched.
-        If (DescriptionAvr <> ReadDescriptionFromAvr(496)) Then
+        If (DescriptionAvr <> ReadDescriptionFromAvr(DESCRIPTION_ADDR)) Then
             comErr = 1
             GoTo End1
         End If
@@ -346,7 +346,7 @@ End3:
         System.Windows.Forms.Application.DoEvents()
 
         ' The whole 139-byte block, including the first 9 bytes, goes to ShowCalibration.
-        DataAll = ReadEep(0, 139, ProgressBar)
+        DataAll = ReadEep(0, LAST_AVR_ADDR, ProgressBar)
         If comErr = 1 Then GoTo End1
 
         LabelRead.BackColor = Color.Gold
@@ -355,7 +355,7 @@ End3:
 
         ' A second full read must match the first. Otherwise the data is not shown in the
         ' controls.
-        If (DataAll <> ReadEep(0, 139, ProgressBar)) Then
+        If (DataAll <> ReadEep(0, LAST_AVR_ADDR, ProgressBar)) Then
             comErr = 1
         End If
         If comErr = 1 Then GoTo End1
@@ -512,7 +512,7 @@ End1:
 
                 ' Read, Program, Monitor and the spark test are enabled only for this device text.
                 ' It is the same name the file header carries after "DN:".
-                If AvrDeviceVerTxt = "PDCIS-A01T" Then
+                If AvrDeviceVerTxt = DEVICE_NAME Then
                     TextBoxAVRconnect.Text = AvrDeviceVerTxt
                     ' enable all buttons
                     ButtonRead.Enabled = True
@@ -522,7 +522,7 @@ End1:
                     IgnitionTest.Enabled = True
                 End If
 
-                If AvrDeviceVerTxt <> "PDCIS-A01T" Then
+                If AvrDeviceVerTxt <> DEVICE_NAME Then
                     TextBoxAVRconnect.Text = "not supported"
                     ' diseble all buttons to avoid avr programming 
                     ButtonRead.Enabled = False
@@ -848,7 +848,7 @@ End2:
     End Sub
 
     Private Sub ButtonIgnitionTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonIgnitionTest.Click
-        AVR_SendCommand(0)
+        AVR_SendCommand(EXECUTE_SPARK_TEST)
     End Sub
 
     Private Sub TriggerMode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TriggerMode.SelectedIndexChanged

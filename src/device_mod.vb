@@ -81,10 +81,10 @@ Module device_mod
             Form1.IgnMap.Value = ConvertStrToDec(dataString.Substring(28, 2))
             ' Map 1 is read at 39 and 99, the second of the two map 1 copies CollectCalibration
             ' writes. The first copies sit at ANGLE_ADDR 15 and REV_ADDR 87.
-            ShowAngleArray(Form1.Ign1Angle, 12, 39, dataString)
-            ShowAngleArray(Form1.Ign2Angle, 12, 63, dataString)
-            ShowRpmArray(Form1.Ign1Rpm, 12, 99, dataString)
-            ShowRpmArray(Form1.Ign2Rpm, 12, 111, dataString)
+            ShowAngleArray(Form1.Ign1Angle, Form1.NrOfIgnControls, 39, dataString)
+            ShowAngleArray(Form1.Ign2Angle, Form1.NrOfIgnControls, 63, dataString)
+            ShowRpmArray(Form1.Ign1Rpm, Form1.NrOfIgnControls, 99, dataString)
+            ShowRpmArray(Form1.Ign2Rpm, Form1.NrOfIgnControls, 111, dataString)
             ' 248 is address 124, the second map 1 point count. Address 123 holds the first copy.
             Form1.NrIgnPointsMap1.Value = ConvertStrToDec(dataString.Substring(248, 2))
             Form1.NrIgnPointsMap2.Value = ConvertStrToDec(dataString.Substring(250, 2))
