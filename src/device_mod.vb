@@ -206,7 +206,7 @@ Module device_mod
         'advance
         dataString += ConvertDecToStr(Form1.Advance.Value * 10)
         'ign map switch
-        dataString += ConvertDecToStr(-Form1.IgnMapSw.Checked And 1S)
+        dataString += ConvertDecToStr(If(Form1.IgnMapSw.Checked, 1, 0))
         'trigger type
         dataString += ConvertDecToStr(Form1.TriggerMode.SelectedIndex + 1)
         'stop switch mode
@@ -222,7 +222,7 @@ Module device_mod
         'Night rev limit
         dataString += ConvertDecToStr(Form1.RevLimit2.Value / 100)
         'Latching stop enable
-        dataString += ConvertDecToStr(-Form1.LatchingStopEnable.Checked And 1S)
+        dataString += ConvertDecToStr(If(Form1.LatchingStopEnable.Checked, 1, 0))
         ' Lobe length takes addresses 136 and 137, so the starting retard lands at 138.
         dataString += Convert16DecToStr(Form1.LobeLength.Value * 10)
         dataString += ConvertDecToStr(Form1.StartingRetard.Value * 10)
